@@ -3,7 +3,7 @@
 # builds and runs the tests. `bash run.sh start`: starts the program with its database.
 set -e
 cd "$(dirname "$0")"
-export MONO_IOMAP=all
+export MONO_IOMAP=all LANG=C.UTF-8
 if ! command -v mono >/dev/null || ! command -v Xvfb >/dev/null; then
   apt-get update -qq
   DEBIAN_FRONTEND=noninteractive apt-get install -y -qq mono-devel libmono-system-windows-forms4.0-cil xvfb fonts-wqy-microhei >/dev/null
@@ -20,7 +20,7 @@ PSQL="psql -h localhost -U postgres -q -v ON_ERROR_STOP=1"
 newdb() { $PSQL -c "drop database if exists $1" -c "create database $1"; $PSQL -d $1 -f src/schema.sql -f src/sample.sql; }
 if [ -z "$DISPLAY" ]; then
   export DISPLAY=:99
-  pgrep -f "Xvfb :99" >/dev/null || { Xvfb :99 -screen 0 1024x768x24 >/dev/null 2>&1 & sleep 1; }
+  [ -e /tmp/.X11-unix/X99 ] || { Xvfb :99 -screen 0 1024x768x24 >/dev/null 2>&1 & sleep 1; }
 fi
 case "$1" in
   test)

@@ -388,7 +388,7 @@ ErrHandler:
         '寫檔.........................
 ExitProc:
         On Error Resume Next
-        fgMenuType.SaveGrid(App.Path & _T("\..\DAT\訂單分類排行表.CSV", ""), C1.Win.C1FlexGrid.FileFormatEnum.TextComma)
+        fgTmp.SaveGrid(App.Path & _T("\..\DAT\訂單分類排行表.CSV", ""), C1.Win.C1FlexGrid.FileFormatEnum.TextComma)
 
         msTemp = _T("存檔名稱:..\DAT\訂單分類排行表.CSV", "")
         Me.Cursor = Cursors.Default
