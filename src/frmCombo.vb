@@ -11,19 +11,22 @@ Public Class frmCombo
         fgList.SelectionMode = C1.Win.C1FlexGrid.Classic.SelModeSettings.flexSelectionByRow
         fgList.Location = New System.Drawing.Point(8, 8)
         fgList.Size = New System.Drawing.Size(300, 300)
+        cmdOK.Size = New System.Drawing.Size(90, 32)
         cmdOK.Text = "確定"
         cmdOK.DialogResult = DialogResult.OK
         cmdOK.Location = New System.Drawing.Point(8, 316)
+        cmdCancel.Size = New System.Drawing.Size(90, 32)
         cmdCancel.Text = "取消"
         cmdCancel.DialogResult = DialogResult.Cancel
-        cmdCancel.Location = New System.Drawing.Point(100, 316)
+        cmdCancel.Location = New System.Drawing.Point(106, 316)
         Me.Controls.Add(fgList)
         Me.Controls.Add(cmdOK)
         Me.Controls.Add(cmdCancel)
         Me.AcceptButton = cmdOK
         Me.CancelButton = cmdCancel
-        Me.ClientSize = New System.Drawing.Size(316, 350)
+        Me.ClientSize = New System.Drawing.Size(316, 356)
         Me.StartPosition = FormStartPosition.CenterScreen
+        Me.Font = New System.Drawing.Font("新細明體", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(136, Byte))
     End Sub
 
     ''' <summary>

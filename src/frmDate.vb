@@ -9,20 +9,23 @@ Public Class frmDate
     Public DatePicked As String = ""
 
     Public Sub New()
+        Me.Font = New System.Drawing.Font("新細明體", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(136, Byte))
+        Me.Controls.Add(calDate)
         calDate.MaxSelectionCount = 1
         calDate.Location = New System.Drawing.Point(8, 8)
+        cmdOK.Size = New System.Drawing.Size(90, 32)
         cmdOK.Text = "確定"
         cmdOK.DialogResult = DialogResult.OK
-        cmdOK.Location = New System.Drawing.Point(8, 190)
+        cmdOK.Location = New System.Drawing.Point(8, calDate.Bottom + 8)
+        cmdCancel.Size = New System.Drawing.Size(90, 32)
         cmdCancel.Text = "取消"
         cmdCancel.DialogResult = DialogResult.Cancel
-        cmdCancel.Location = New System.Drawing.Point(100, 190)
-        Me.Controls.Add(calDate)
+        cmdCancel.Location = New System.Drawing.Point(106, calDate.Bottom + 8)
         Me.Controls.Add(cmdOK)
         Me.Controls.Add(cmdCancel)
         Me.AcceptButton = cmdOK
         Me.CancelButton = cmdCancel
-        Me.ClientSize = New System.Drawing.Size(250, 225)
+        Me.ClientSize = New System.Drawing.Size(calDate.Right + 8, cmdOK.Bottom + 8)
         Me.StartPosition = FormStartPosition.CenterScreen
     End Sub
 

@@ -11,6 +11,7 @@ Public Class frmMsg
         txtMsg.ReadOnly = True
         txtMsg.ScrollBars = ScrollBars.Both
         txtMsg.Dock = DockStyle.Fill
+        cmdOK.Size = New System.Drawing.Size(90, 32)
         cmdOK.Text = "確定"
         cmdOK.Dock = DockStyle.Bottom
         cmdOK.DialogResult = DialogResult.OK
@@ -19,6 +20,7 @@ Public Class frmMsg
         Me.AcceptButton = cmdOK
         Me.ClientSize = New System.Drawing.Size(480, 300)
         Me.StartPosition = FormStartPosition.CenterScreen
+        Me.Font = New System.Drawing.Font("新細明體", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(136, Byte))
     End Sub
 
     ''' <summary>

@@ -19,6 +19,7 @@ Public Class frmNumKey
         Next
         txtValue.ReadOnly = True
         txtValue.Dock = DockStyle.Top
+        cmdCancel.Size = New System.Drawing.Size(90, 32)
         cmdCancel.Text = "取消"
         cmdCancel.Dock = DockStyle.Bottom
         cmdCancel.DialogResult = DialogResult.Cancel
@@ -28,6 +29,7 @@ Public Class frmNumKey
         Me.CancelButton = cmdCancel
         Me.ClientSize = New System.Drawing.Size(240, 300)
         Me.StartPosition = FormStartPosition.CenterScreen
+        Me.Font = New System.Drawing.Font("新細明體", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(136, Byte))
     End Sub
 
     Private Sub Key_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)

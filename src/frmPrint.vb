@@ -13,6 +13,7 @@ Public Class frmPrint
         Me.Controls.Add(vsp)
         Me.ClientSize = New System.Drawing.Size(760, 540)
         Me.StartPosition = FormStartPosition.CenterScreen
+        Me.Font = New System.Drawing.Font("新細明體", 12.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(136, Byte))
     End Sub
 
     Private Sub frmPrint_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
