@@ -20,7 +20,8 @@ PSQL="psql -h localhost -U postgres -q -v ON_ERROR_STOP=1"
 newdb() { $PSQL -c "drop database if exists $1" -c "create database $1"; $PSQL -d $1 -f src/schema.sql -f src/sample.sql; }
 if [ -z "$DISPLAY" ]; then
   export DISPLAY=:99
-  [ -e /tmp/.X11-unix/X99 ] || { Xvfb :99 -screen 0 1024x768x24 >/dev/null 2>&1 & sleep 1; }
+  Xvfb :99 -screen 0 1024x768x24 >/dev/null 2>&1 &  # ends at once where one already serves :99
+  sleep 1
 fi
 case "$1" in
   test)

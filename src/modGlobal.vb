@@ -90,7 +90,6 @@ Public Module modGlobal
     ''' </summary>
     Public Sub FGLoad(ByVal pGrid As C1.Win.C1FlexGrid.Classic.C1FlexGridClassic, ByVal psSQL As String)
         Dim loRS As IRecordSetBase = goFC.Execute(psSQL)
-        pGrid.Rows = 1
         While loRS.EOF = False
             pGrid.AddItem(loRS.WriteToLine(False, Left(pGrid.ClipSeparators, 1)))
             loRS.MoveNext()

@@ -5,18 +5,18 @@
 Public Class RecordSetTests
     <Test>
     Public Sub RecordSetIsWrittenToAFileACSVAndALine()
-        Dim loRS As IRecordSetBase = goFC.Execute("Select TypeNo, TypeName From MenuType Where TypeNo < 3 Order By TypeNo")
+        Dim loRS As IRecordSetBase = goFC.Execute("Select TypeNo, TypeName From MenuType Order By TypeNo")
         Assert.AreEqual("1;麵類", loRS.WriteToLine(False, ";"))
         Dim lsFile As String = System.IO.Path.GetTempFileName()
         Assert.IsTrue(loRS.WriteToCSV(lsFile, "MenuType"))
         Assert.IsTrue(loRS.WriteToFile(lsFile, "", True, False, vbTab))
-        Assert.AreEqual({"MenuType", """1"",""麵類""", """2"",""飯類""", "1" & vbTab & "麵類", "2" & vbTab & "飯類"}, File.ReadAllLines(lsFile))
+        Assert.AreEqual({"MenuType", """1"",""麵類""", """2"",""飯類""", """3"",""飲料""", "1" & vbTab & "麵類", "2" & vbTab & "飯類", "3" & vbTab & "飲料"}, File.ReadAllLines(lsFile))
         Assert.IsFalse(loRS.WriteToFile(lsFile & ".missing/MenuType.txt", System.Text.Encoding.UTF8))
     End Sub
 
     <Test>
     Public Sub MovesStopAtTheEndsOfEmptyAndFullSets()
-        Dim loEmpty As IRecordSetBase = goFC.Execute("Select TypeNo From MenuType Where TypeNo < 0")
+        Dim loEmpty As IRecordSetBase = goFC.Execute("Select TypeNo From MenuType Where TypeNo Is Null")
         Assert.IsTrue(loEmpty.IsNull And loEmpty.EOF)
         Assert.IsFalse(loEmpty.MoveFirst() Or loEmpty.MoveLast() Or loEmpty.MoveNext() Or loEmpty.MovePrevious())
         Assert.IsTrue(loEmpty.EOF)
@@ -36,7 +36,7 @@ Public Class RecordSetTests
 
     <Test>
     Public Sub FieldsAreFoundInAnyCaseWithNullsAndTypes()
-        Dim loRS As IRecordSetBase = goFC.Execute("Select PriceCap, Sum(Qty) As SumQty, Max(FileDate) As LastDate From OrderI Where TypeNo = 2 Group By PriceCap")
+        Dim loRS As IRecordSetBase = goFC.Execute("Select PriceCap, Sum(Qty) As SumQty, Max(FileDate) As LastDate From OrderI Where PriceCap Is Null Group By PriceCap")
         Assert.IsNull(loRS("PRICECAP"))
         Assert.AreEqual("2", loRS("SumQty"))
         Assert.AreEqual("2024/03/31 17:00:00", loRS("lastdate"))
