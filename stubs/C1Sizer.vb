@@ -1,11 +1,9 @@
-' Stand-in for ComponentOne's C1SizerLight (C1.Win.C1Sizer), which no registry serves. It only keeps
-' the values that the designer sets: fmAP611 turns auto-resize off, so nothing is resized.
+' Stand-in for ComponentOne's C1SizerLight (C1.Win.C1Sizer), which no registry serves. It keeps the
+' values that the designer sets; fmAP611 turns auto-resize off, so nothing is resized.
 Namespace C1.Win.C1Sizer
     Public Class C1SizerLight
         Inherits System.ComponentModel.Component
         Implements System.ComponentModel.ISupportInitialize
-
-        Private mbAutoResize As Boolean
 
         Public Sub New(ByVal container As System.ComponentModel.IContainer)
             container.Add(Me)
@@ -14,8 +12,10 @@ Namespace C1.Win.C1Sizer
         Public Property Enabled As Boolean
         Public Property ResizeFonts As Boolean
 
+        ''' <summary>
+        ''' The form turns auto-resize off, and nothing is resized either way.
+        ''' </summary>
         Public Sub SetAutoResize(ByVal form As Form, ByVal value As Boolean)
-            mbAutoResize = value
         End Sub
 
         Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
