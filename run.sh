@@ -4,24 +4,23 @@
 set -e
 cd "$(dirname "$0")"
 export MONO_IOMAP=all LANG=C.UTF-8
-if ! command -v mono >/dev/null || ! command -v Xvfb >/dev/null; then
+if ! command -v mono >/dev/null || ! command -v Xvfb >/dev/null || ! ls /usr/lib/postgresql/*/bin/initdb >/dev/null 2>&1; then
   apt-get update -qq
-  DEBIAN_FRONTEND=noninteractive apt-get install -y -qq mono-devel libmono-system-windows-forms4.0-cil xvfb fonts-wqy-microhei >/dev/null
+  DEBIAN_FRONTEND=noninteractive apt-get install -y -qq mono-devel libmono-system-windows-forms4.0-cil xvfb fonts-wqy-microhei postgresql >/dev/null
+  service postgresql stop >/dev/null 2>&1 || true  # the package's own cluster; the one below serves AP611
 fi
 PGDATA=/tmp/ap611-pgdata
-PGBIN=$(dirname "$(readlink -f "$(command -v initdb)")")
-if [ ! -s $PGDATA/PG_VERSION ]; then
-  install -d -o postgres $PGDATA
+PGBIN=$(ls -d /usr/lib/postgresql/*/bin | tail -1)
+if ! pg_isready -q -h localhost; then  # a fresh cluster: one left by a killed server may hold stale lock files
+  rm -rf $PGDATA; install -d -o postgres $PGDATA
   su postgres -c "$PGBIN/initdb -D $PGDATA -A trust -U postgres -E UTF8" >/dev/null
+  su postgres -c "$PGBIN/pg_ctl start -w -D $PGDATA -l $PGDATA/log -o '-k $PGDATA -c listen_addresses=localhost'" >/dev/null
 fi
-su postgres -c "$PGBIN/pg_ctl status -D $PGDATA" >/dev/null ||
-  su postgres -c "$PGBIN/pg_ctl start -w -D $PGDATA -l $PGDATA/log -o '-k /tmp -c listen_addresses=localhost'" >/dev/null
 PSQL="psql -h localhost -U postgres -q -v ON_ERROR_STOP=1"
 newdb() { $PSQL -c "drop database if exists $1" -c "create database $1"; $PSQL -d $1 -f src/schema.sql -f src/sample.sql; }
-if [ -z "$DISPLAY" ]; then
-  export DISPLAY=:99
-  Xvfb :99 -screen 0 1024x768x24 >/dev/null 2>&1 &  # ends at once where one already serves :99
-  sleep 1
+if [ -z "$DISPLAY" ]; then  # Xvfb on a free display, which it names on fd 3
+  exec 3< <(Xvfb -displayfd 1 -screen 0 1024x768x24 2>/dev/null)
+  read -r n <&3; export DISPLAY=:$n
 fi
 case "$1" in
   test)
