@@ -18,7 +18,7 @@ if ! pg_isready -q -h localhost; then  # a fresh cluster: one left by a killed s
 fi
 PSQL="psql -h localhost -U postgres -q -v ON_ERROR_STOP=1"
 newdb() { $PSQL -c "drop database if exists $1" -c "create database $1"; $PSQL -d $1 -f src/schema.sql -f src/sample.sql; }
-if [ -z "$DISPLAY" ]; then  # Xvfb on a free display, which it names on fd 3
+if [ -z "$DISPLAY" ]; then  # Xvfb on a free display, whose number it writes to the pipe read on fd 3
   exec 3< <(Xvfb -displayfd 1 -screen 0 1024x768x24 2>/dev/null)
   read -r n <&3; export DISPLAY=:$n
 fi
