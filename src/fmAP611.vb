@@ -395,7 +395,7 @@ ExitProc:
         Exit Sub
 ErrHandler:
         ErrorProc("cmdTypeOrder_Click")
-        Resume Next
+        Resume ExitProc
     End Sub
 
     Private Sub txtShipDateB_DoubleClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtShipDateB.DoubleClick

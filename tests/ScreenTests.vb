@@ -155,6 +155,13 @@ Public Class ScreenTests
         lsPreview = Report()
         CollectionAssert.IsSubsetOf({"#	牛肉麵	1	150", "#	陽春麵	3	150", "#	雞肉飯	2	160"}, lsPreview)
         Assert.AreEqual(9, lsPreview.Length)
+
+        File.Delete(gERRFile)
+        moForm.txtShipDateB.Text = "2024/02/30"
+        Dim loClick As New Threading.Thread(Sub() TestHelpers.Raise(moForm.cmdTypeOrder, "Click")) With {.IsBackground = True}
+        loClick.Start()
+        Assert.IsTrue(loClick.Join(60000), "a mistyped date leaves the report running")
+        StringAssert.Contains("cmdTypeOrder_Click: 13 ", File.ReadAllText(gERRFile))
     End Sub
 
     ''' <summary>
