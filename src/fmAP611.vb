@@ -150,9 +150,8 @@ ErrHandler:
         ' folder.
         infoReader = My.Computer.FileSystem.GetFileInfo(msPath & "\" & msAppName)
 
-        Dim msText As Object = infoReader.CreationTime
         Dim myTip As New ToolTip
-        myTip.SetToolTip(lblProgID, msText)
+        myTip.SetToolTip(lblProgID, infoReader.CreationTime)
 ExitProc:
         On Error Resume Next
         Exit Sub
