@@ -592,7 +592,7 @@ ExitProc:
         On Error Resume Next
         Exit Sub
 ErrHandler:
-        ErrorProc("txtKPType2_DoubleClick")
+        ErrorProc("txtKPType_DoubleClick")
         Resume Next
     End Sub
 
