@@ -50,7 +50,7 @@ Partial Class fmAP611
         Me.lblProgID = New System.Windows.Forms.Label
         Me.lblTitle = New System.Windows.Forms.Label
         Me.pnlMain = New System.Windows.Forms.Panel
-        Me.TabPage = New C1.Win.C1Command.C1DockingTab
+        Me.tabMain = New C1.Win.C1Command.C1DockingTab
         Me.pag1 = New C1.Win.C1Command.C1DockingTabPage
         Me.cmdTypeOrder = New System.Windows.Forms.Button
         Me.txtOrderTypeDscp = New System.Windows.Forms.TextBox
@@ -80,8 +80,8 @@ Partial Class fmAP611
         Me.pnlBottom.SuspendLayout()
         Me.pnlTop.SuspendLayout()
         Me.pnlMain.SuspendLayout()
-        CType(Me.TabPage, System.ComponentModel.ISupportInitialize).BeginInit()
-        Me.TabPage.SuspendLayout()
+        CType(Me.tabMain, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.tabMain.SuspendLayout()
         Me.pag1.SuspendLayout()
         Me.Frame1.SuspendLayout()
         CType(Me.fgMenuType, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -188,7 +188,7 @@ Partial Class fmAP611
         'pnlMain
         '
         Me.pnlMain.BackColor = System.Drawing.Color.FromArgb(CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer), CType(CType(224, Byte), Integer))
-        Me.pnlMain.Controls.Add(Me.TabPage)
+        Me.pnlMain.Controls.Add(Me.tabMain)
         Me.pnlMain.Dock = System.Windows.Forms.DockStyle.Fill
         Me.pnlMain.Location = New System.Drawing.Point(0, 40)
         Me.pnlMain.Margin = New System.Windows.Forms.Padding(4)
@@ -196,18 +196,18 @@ Partial Class fmAP611
         Me.pnlMain.Size = New System.Drawing.Size(792, 530)
         Me.pnlMain.TabIndex = 3
         '
-        'TabPage
+        'tabMain
         '
-        Me.TabPage.Controls.Add(Me.pag1)
-        Me.TabPage.Controls.Add(Me.pag2)
-        Me.TabPage.Font = New System.Drawing.Font("Tahoma", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
-        Me.TabPage.Location = New System.Drawing.Point(2, 2)
-        Me.TabPage.Name = "TabPage"
-        Me.TabPage.Size = New System.Drawing.Size(787, 491)
-        Me.TabPage.TabIndex = 3
-        Me.TabPage.TabsSpacing = 1
-        Me.TabPage.TabStyle = CType(4, C1.Win.C1Command.TabStyleEnum)
-        Me.TabPage.VisualStyleBase = CType(11, C1.Win.C1Command.VisualStyle)
+        Me.tabMain.Controls.Add(Me.pag1)
+        Me.tabMain.Controls.Add(Me.pag2)
+        Me.tabMain.Font = New System.Drawing.Font("Tahoma", 14.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
+        Me.tabMain.Location = New System.Drawing.Point(2, 2)
+        Me.tabMain.Name = "tabMain"
+        Me.tabMain.Size = New System.Drawing.Size(787, 491)
+        Me.tabMain.TabIndex = 3
+        Me.tabMain.TabsSpacing = 1
+        Me.tabMain.TabStyle = CType(4, C1.Win.C1Command.TabStyleEnum)
+        Me.tabMain.VisualStyleBase = CType(11, C1.Win.C1Command.VisualStyle)
         '
         'pag1
         '
@@ -517,8 +517,8 @@ Partial Class fmAP611
         Me.pnlBottom.ResumeLayout(False)
         Me.pnlTop.ResumeLayout(False)
         Me.pnlMain.ResumeLayout(False)
-        CType(Me.TabPage, System.ComponentModel.ISupportInitialize).EndInit()
-        Me.TabPage.ResumeLayout(False)
+        CType(Me.tabMain, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.tabMain.ResumeLayout(False)
         Me.pag1.ResumeLayout(False)
         Me.pag1.PerformLayout()
         Me.Frame1.ResumeLayout(False)
@@ -530,7 +530,7 @@ Partial Class fmAP611
 
     End Sub
     Friend WithEvents Timer1 As System.Windows.Forms.Timer
-    Friend WithEvents TabPage As C1.Win.C1Command.C1DockingTab
+    Friend WithEvents tabMain As C1.Win.C1Command.C1DockingTab
     Friend WithEvents pag1 As C1.Win.C1Command.C1DockingTabPage
     Friend WithEvents fgMenuType As C1.Win.C1FlexGrid.Classic.C1FlexGridClassic
     Friend WithEvents pag2 As C1.Win.C1Command.C1DockingTabPage
